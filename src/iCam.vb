@@ -68,7 +68,6 @@ Public Class iCam
 
    Public Sub initCam(ByVal parentH As Integer, ByVal currentDevice As String)
       If (Not iRunning) Then
-         currentDevice = iDevice
          hHwnd = capCreateCaptureWindowA(
             currentDevice, (WS_VISIBLE Or WS_CHILD), 0, 0, OutputWidth, OutputHeight, parentH, 0)
          If Not setCam() Then
@@ -151,10 +150,8 @@ Public Class iCam
    Private Temp As Image
    Public Function ConvertBMP(ByVal BMPFullPath As String, ByVal imgFormat As System.Drawing.Imaging.ImageFormat) As Boolean
 
-      ' This is outside the Try, so a missing or unreadable file throws to the caller instead of
-      ' returning False.
-      Dim bmp As New Bitmap(BMPFullPath)
       Try
+         Dim bmp As New Bitmap(BMPFullPath)
          Dim strFilePath = System.IO.Path.GetDirectoryName(BMPFullPath)
          strFilePath = System.IO.Path.Combine(strFilePath, System.IO.Path.GetFileNameWithoutExtension(BMPFullPath))
          ' The extension is the format name, so C:\shots\a.bmp with ImageFormat.Png becomes
@@ -187,7 +184,7 @@ Public Class iCam
          ' Recording starts only on a connected camera. Otherwise nothing is sent and the status
          ' is unchanged.
          If iRunning Then
-            SendMessage(hHwnd, WM_CAP_SEQUENCE, 0, Nothing)
+            SendMessage(hHwnd, WM_CAP_SEQUENCE, 0, 0)
             StatusString = "Video in registrazione..."
          End If
       Catch
