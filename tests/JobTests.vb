@@ -80,7 +80,7 @@ Public Class JobTests
 			form.ButtonFPSClick(Nothing, EventArgs.Empty)
 			form.ButtonPlayClick(Nothing, EventArgs.Empty)
 			form.Timer1Tick(Nothing, EventArgs.Empty)
-			Assert.Equal("Video in registrazione...", CType(Find(Of StatusStrip)(form, "statusStrip1").Items(0).Text, String))
+			Assert.Equal("Video in registrazione...", Find(Of StatusStrip)(form, "statusStrip1").Items(0).Text)
 			Find(Of TextBox)(form, "txtVideo").Text = video
 			form.ButtonStopVideoClick(Nothing, EventArgs.Empty)
 			form.Timer1Tick(Nothing, EventArgs.Empty)
