@@ -56,7 +56,7 @@ Public Partial Class ProCam
 	End Sub
 	
 	Sub buttonStartClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonStart.Click
-		iDevice = lstDevices.SelectedItem.ToString()
+		iDevice = lstDevices.SelectedIndex.ToString()
 		WebCam.initCam(objPreview.Handle.ToInt32, iDevice)
 		EnableForm()
 	End Sub
@@ -96,7 +96,7 @@ Public Partial Class ProCam
 	End Sub
 	
 	Sub LstDevicesDoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		iDevice = lstDevices.SelectedItem.ToString()
+		iDevice = lstDevices.SelectedIndex.ToString()
 		WebCam.initCam(objPreview.Handle.ToInt32, iDevice)
 		EnableForm()
 	End Sub
@@ -194,7 +194,7 @@ Public Partial Class ProCam
 			' camera is not restarted.
 			WebCam.setFrameRate(CInt(txtFPS.Text))
 			'Restart della camera :
-			iDevice = lstDevices.SelectedItem.ToString()
+			iDevice = lstDevices.SelectedIndex.ToString()
 			WebCam.initCam(objPreview.Handle.ToInt32, iDevice)
 			EnableForm()
 			

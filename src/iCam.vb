@@ -33,7 +33,7 @@ Public Class iCam
       ByVal cbName As Int32, ByVal lpszVer As String, _
       ByVal cbVer As Int32) As Boolean
 
-   Private iDevice As String 'Webcam name
+   Private iDevice As String 'Webcam index in the device list
    Public StatusString As String
    Public iRunning As Boolean = False 'is webcam running ?
    ''' <summary>
@@ -68,6 +68,7 @@ Public Class iCam
 
    Public Sub initCam(ByVal parentH As Integer, ByVal currentDevice As String)
       If (Not iRunning) Then
+         iDevice = currentDevice
          hHwnd = capCreateCaptureWindowA(
             currentDevice, (WS_VISIBLE Or WS_CHILD), 0, 0, OutputWidth, OutputHeight, parentH, 0)
          If Not setCam() Then

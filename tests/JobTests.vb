@@ -43,28 +43,39 @@ Public Class JobTests
 	<Fact>
 	Public Sub StartStopAndResetTheCamera()
 		Dim cam As New iCam()
-		cam.initCam(0, "Cam A")
+		cam.initCam(0, "0")
 		Assert.True(cam.iRunning)
-		cam.initCam(0, "Cam A")
+		cam.initCam(0, "0")
 		Assert.Equal("WebCam già avviata", cam.StatusString)
 		cam.CloseCam()
 		Assert.False(cam.iRunning)
 		Assert.Equal("WebCam chiusa", cam.StatusString)
-		cam.initCam(0, "Cam A")
+		cam.initCam(0, "0")
 		cam.resetCam()
 		Assert.False(cam.iRunning)
 		Assert.Equal("WebCam resettata", cam.StatusString)
 		Environment.SetEnvironmentVariable("PROCAM_STUB_CAMERAS", ";")
-		cam.initCam(0, "Cam A")
+		cam.initCam(0, "0")
 		Assert.False(cam.iRunning)
 		Assert.Equal("Errore nel set-up della WebCam", cam.StatusString)
+		' "Avvia" connects the device chosen in the list: with Cam B chosen and then unplugged, it
+		' must not start Cam A.
+		Environment.SetEnvironmentVariable("PROCAM_STUB_CAMERAS", "Cam A;Cam B")
+		Using form As New ProCam()
+			form.Show()
+			Find(Of ListBox)(form, "lstDevices").SelectedIndex = 1
+			Environment.SetEnvironmentVariable("PROCAM_STUB_CAMERAS", "Cam A")
+			form.buttonStartClick(Nothing, EventArgs.Empty)
+			form.Timer1Tick(Nothing, EventArgs.Empty)
+			Assert.Equal("Errore nel set-up della WebCam", Find(Of StatusStrip)(form, "statusStrip1").Items(0).Text)
+		End Using
 	End Sub
 
 	<Fact>
 	Public Sub GrabsAFrameToABitmap()
 		Dim shot = Path.Combine(Folder, "frame.bmp")
 		Dim cam As New iCam()
-		cam.initCam(0, "Cam A")
+		cam.initCam(0, "0")
 		cam.SaveFrame(shot)
 		Using frame As New Bitmap(shot)
 			Assert.True(frame.Width > 0)
