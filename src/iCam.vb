@@ -140,8 +140,11 @@ Public Class iCam
 
    Public Sub SaveFrame(ByVal FileName As String)
       Try
-         SendMessage(hHwnd, WM_CAP_FILE_SAVEDIB, 0, FileName)
-         StatusString = "Frame salvato con successo in " & FileName
+         If SendMessage(hHwnd, WM_CAP_FILE_SAVEDIB, 0, FileName) = 1 Then
+            StatusString = "Frame salvato con successo in " & FileName
+         Else
+            StatusString = "Errore nel salvataggio del File"
+         End If
       Catch
          StatusString = "Errore nel salvataggio del File"
       End Try
@@ -172,8 +175,11 @@ Public Class iCam
    Public Sub StopVideo(ByVal FileName As String)
       Try
          If iRunning Then
-            SendMessage(hHwnd, WM_CAP_FILE_SAVEAS, 0, FileName)
-            StatusString = "Video fermato e salvato in " & FileName
+            If SendMessage(hHwnd, WM_CAP_FILE_SAVEAS, 0, FileName) = 1 Then
+               StatusString = "Video fermato e salvato in " & FileName
+            Else
+               StatusString = "Impossibile salvare il Video"
+            End If
          End If
       Catch
          StatusString = "Impossibile salvare il Video"
