@@ -155,17 +155,18 @@ Public Class iCam
    Public Function ConvertBMP(ByVal BMPFullPath As String, ByVal imgFormat As System.Drawing.Imaging.ImageFormat) As Boolean
 
       Try
-         Dim bmp As New Bitmap(BMPFullPath)
-         Dim strFilePath = System.IO.Path.GetDirectoryName(BMPFullPath)
-         strFilePath = System.IO.Path.Combine(strFilePath, System.IO.Path.GetFileNameWithoutExtension(BMPFullPath))
-         ' The extension is the format name, so C:\shots\a.bmp with ImageFormat.Png becomes
-         ' C:\shots\a.Png.
-         strFilePath = strFilePath & "." & imgFormat.ToString
-         bmp.Save(strFilePath, imgFormat)
-         StatusString = "Conversione effettuata con successo in " & strFilePath
-         ' This is updated only after a successful save.
-         Me.PathString = IO.Path.GetDirectoryName(strFilePath)
-         Return True
+         Using bmp As New Bitmap(BMPFullPath)
+            Dim strFilePath = System.IO.Path.GetDirectoryName(BMPFullPath)
+            strFilePath = System.IO.Path.Combine(strFilePath, System.IO.Path.GetFileNameWithoutExtension(BMPFullPath))
+            ' The extension is the format name, so C:\shots\a.bmp with ImageFormat.Png becomes
+            ' C:\shots\a.Png.
+            strFilePath = strFilePath & "." & imgFormat.ToString
+            bmp.Save(strFilePath, imgFormat)
+            StatusString = "Conversione effettuata con successo in " & strFilePath
+            ' This is updated only after a successful save.
+            Me.PathString = IO.Path.GetDirectoryName(strFilePath)
+            Return True
+         End Using
       Catch
          StatusString = "Conversione fallita."
          Return False
