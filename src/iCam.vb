@@ -119,7 +119,7 @@ Public Class iCam
    Public Sub CloseCam()
       Try
          If iRunning Then
-               SendMessage(hHwnd, WM_CAP_DRIVER_DISCONNECT, CShort(0), 0)
+               SendMessage(hHwnd, WM_CAP_DRIVER_DISCONNECT, 0, 0)
             iRunning = False
             StatusString = "WebCam chiusa"
          End If
