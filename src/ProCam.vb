@@ -16,21 +16,19 @@ Public Partial Class ProCam
 		CheckDeviceList()
 	End Sub
 	Public Sub LoadDeviceList()
-		Dim s1 As String
 		Dim i As Integer = 0
 		Dim bReturn As Boolean
 		
 		Do
 			' Both buffers are 100 characters to match the lengths passed below, and they are made
 			' anew for every index, since Mono hands a buffer back cut to the name written in it.
-			Dim s2 As String = Space(100)
-			Dim s3 As String = Space(100)
+			Dim strName As String = Space(100)
+			Dim strVer As String = Space(100)
 			' Indices are probed from 0 upward, and the loop ends at the first index where the
 			' call returns False, so no device after a gap is listed.
-			bReturn = iCam.capGetDriverDescriptionA(CShort(i), s2, 100, s3, 100)
+			bReturn = iCam.capGetDriverDescriptionA(CShort(i), strName, 100, strVer, 100)
 			If bReturn = True Then
-				s1 = s2.Trim()
-				lstDevices.Items.Add(s1)
+				lstDevices.Items.Add(strName.Trim())
 			End If
 			i = i + 1
 		Loop Until bReturn = False
