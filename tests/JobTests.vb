@@ -1,5 +1,5 @@
-' One test a job of ../shared/JOBS.md, through the form and iCam as the program joins them, on
-' the camera stand-in of stubs/ (its devices are named by PROCAM_STUB_CAMERAS).
+' One test a job of the program, through the form and iCam as the program joins them, on the
+' camera stand-in of stubs/ (its devices are named by PROCAM_STUB_CAMERAS).
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class JobTests
