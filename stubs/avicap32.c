@@ -1,6 +1,6 @@
 /* Stand-in for the webcam: Video for Windows' avicap32 and user32's SendMessageA, with only
  * what iCam.vb calls. It is no device and no renderer: no preview is drawn, and its frames are
- * generated pictures. Built as libavicap32.so and libuser32.so, which Mono loads for iCam's
+ * blank pictures. Built as libavicap32.so and libuser32.so, which Mono loads for iCam's
  * Declare statements from LD_LIBRARY_PATH.
  * The devices are named by PROCAM_STUB_CAMERAS, names separated by ';' (unset: one device,
  * "Stand-in camera"). */
@@ -17,7 +17,6 @@
 static int window;             /* handle of the capture window, 0 before there is one */
 static int connected = -1;     /* index of the connected device */
 static int rate = 15;          /* milliseconds between frames */
-static int frame;              /* number of the next generated frame */
 static int recording;
 static struct timespec recordStart;
 
@@ -46,23 +45,14 @@ int capCreateCaptureWindowA(const char *title, int style, int x, int y, int widt
                             int parent, int id) {
     connected = -1;
     recording = 0;
-    return window = (window ? window : 0x7C00) + 1;
-}
-
-/* A picture of bands that move with n, as bottom-up BGR rows. */
-static void drawFrame(unsigned char *pixels, int n) {
-    for (int y = 0; y < FRAME_HEIGHT; y++)
-        for (int x = 0; x < FRAME_WIDTH; x++) {
-            unsigned char *p = pixels + (y * FRAME_WIDTH + x) * 3;
-            p[0] = (unsigned char)(x * 255 / FRAME_WIDTH);
-            p[1] = (unsigned char)(y * 255 / FRAME_HEIGHT);
-            p[2] = ((x + n * 8) / 16 % 2) ? 255 : 0;
-        }
+    return ++window;
 }
 
 static void put16(FILE *f, int v) { fputc(v & 0xFF, f); fputc((v >> 8) & 0xFF, f); }
 static void put32(FILE *f, unsigned v) { put16(f, v & 0xFFFF); put16(f, v >> 16); }
 static void putTag(FILE *f, const char *tag) { fwrite(tag, 1, 4, f); }
+
+static unsigned char pixels[FRAME_BYTES]; /* a blank frame */
 
 static void putBitmapInfo(FILE *f) {
     put32(f, 40); put32(f, FRAME_WIDTH); put32(f, FRAME_HEIGHT); put16(f, 1); put16(f, 24);
@@ -70,10 +60,8 @@ static void putBitmapInfo(FILE *f) {
 }
 
 static int saveDib(const char *path) {
-    static unsigned char pixels[FRAME_BYTES];
     FILE *f = fopen(path, "wb");
     if (!f) return 0;
-    drawFrame(pixels, frame++);
     fwrite("BM", 1, 2, f);
     put32(f, 54 + FRAME_BYTES); put32(f, 0); put32(f, 54);
     putBitmapInfo(f);
@@ -83,7 +71,6 @@ static int saveDib(const char *path) {
 
 /* An uncompressed AVI of count frames, each shown for rate milliseconds. */
 static int saveAvi(const char *path, int count) {
-    static unsigned char pixels[FRAME_BYTES];
     FILE *f = fopen(path, "wb");
     if (!f) return 0;
     unsigned chunk = 8 + FRAME_BYTES, movi = 4 + count * chunk, idx = 16 * count;
@@ -102,7 +89,6 @@ static int saveAvi(const char *path, int count) {
     putTag(f, "strf"); put32(f, 40); putBitmapInfo(f);
     putTag(f, "LIST"); put32(f, movi); putTag(f, "movi");
     for (int i = 0; i < count; i++) {
-        drawFrame(pixels, frame++);
         putTag(f, "00db"); put32(f, FRAME_BYTES); fwrite(pixels, 1, FRAME_BYTES, f);
     }
     putTag(f, "idx1"); put32(f, idx);
